@@ -280,7 +280,7 @@ Public Class Form2
     ''' yellow, and alarm 50x20 green. An empty dial, second-hand or alarm name leaves that bitmap
     ''' as it was. An empty minute or hour name builds the placeholder.
     ''' </summary>
-    Private Sub BmpGet()
+    Public Sub BmpGet()
         If BackImageName.Length > 0 Then
             If Not File.Exists(BackImageName) Then
                 System.Console.WriteLine("No Exists " & BackImageName)
@@ -292,7 +292,7 @@ Public Class Form2
                 ' colour becomes transparent.
                 Bitmap1.MakeTransparent(Bitmap1.GetPixel(0, 0))
             Catch ex As Exception
-                Bitmap1 = New System.Drawing.Bitmap(400, 400, System.Drawing.Imaging.PixelFormat.Format64bppPArgb)
+                Bitmap1 = New System.Drawing.Bitmap(400, 400, System.Drawing.Imaging.PixelFormat.Format32bppPArgb)
 
                 BBackColor = System.Drawing.Color.Red
                 BitmapClear(Bitmap1, System.Drawing.Color.Gray)
@@ -308,7 +308,7 @@ Public Class Form2
                 Bitmap2 = New System.Drawing.Bitmap(Hari1Name)
                 Bitmap2.MakeTransparent(Bitmap2.GetPixel(0, 0))
             Catch ex As Exception
-                Bitmap2 = New System.Drawing.Bitmap(150, 5, System.Drawing.Imaging.PixelFormat.Format64bppPArgb)
+                Bitmap2 = New System.Drawing.Bitmap(150, 5, System.Drawing.Imaging.PixelFormat.Format32bppPArgb)
                 BitmapClear(Bitmap2, System.Drawing.Color.Red)
             End Try
         End If
@@ -321,12 +321,12 @@ Public Class Form2
                 Bitmap3 = New System.Drawing.Bitmap(Hari2Name)
                 Bitmap3.MakeTransparent(Bitmap3.GetPixel(0, 0))
             Catch ex As Exception
-                Bitmap3 = New System.Drawing.Bitmap(120, 5, System.Drawing.Imaging.PixelFormat.Format64bppPArgb)
+                Bitmap3 = New System.Drawing.Bitmap(120, 5, System.Drawing.Imaging.PixelFormat.Format32bppPArgb)
                 BitmapClear(Bitmap3, System.Drawing.Color.Blue)
             End Try
         Else
             Bitmap3 = Nothing
-            Bitmap3 = New System.Drawing.Bitmap(120, 5, System.Drawing.Imaging.PixelFormat.Format64bppPArgb)
+            Bitmap3 = New System.Drawing.Bitmap(120, 5, System.Drawing.Imaging.PixelFormat.Format32bppPArgb)
             BitmapClear(Bitmap3, System.Drawing.Color.Blue)
         End If
         If Hari3Name.Length > 0 Then
@@ -338,12 +338,12 @@ Public Class Form2
                 Bitmap4 = New System.Drawing.Bitmap(Hari3Name)
                 Bitmap4.MakeTransparent(Bitmap4.GetPixel(0, 0))
             Catch ex As Exception
-                Bitmap4 = New System.Drawing.Bitmap(100, 5, System.Drawing.Imaging.PixelFormat.Format64bppPArgb)
+                Bitmap4 = New System.Drawing.Bitmap(100, 5, System.Drawing.Imaging.PixelFormat.Format32bppPArgb)
                 BitmapClear(Bitmap4, System.Drawing.Color.Yellow)
             End Try
         Else
             Bitmap4 = Nothing
-            Bitmap4 = New System.Drawing.Bitmap(100, 5, System.Drawing.Imaging.PixelFormat.Format64bppPArgb)
+            Bitmap4 = New System.Drawing.Bitmap(100, 5, System.Drawing.Imaging.PixelFormat.Format32bppPArgb)
             BitmapClear(Bitmap4, System.Drawing.Color.Yellow)
         End If
         ' The glass layers get no colour key. Their fallbacks take Bitmap1's size, so the dial
@@ -357,7 +357,7 @@ Public Class Form2
                 Bitmap11 = New System.Drawing.Bitmap(GlassName)
             Catch ex As Exception
                 Dim sz As Drawing.Size = Bitmap1.Size
-                Bitmap11 = New System.Drawing.Bitmap(sz.Width, sz.Height, System.Drawing.Imaging.PixelFormat.Format64bppPArgb)
+                Bitmap11 = New System.Drawing.Bitmap(sz.Width, sz.Height, System.Drawing.Imaging.PixelFormat.Format32bppPArgb)
                 Dim i As Integer
                 Dim j As Integer
                 ' SetPixel runs once per pixel. A 400x400 dial means 160,000 calls.
@@ -370,7 +370,7 @@ Public Class Form2
         Else
             Dim sz As Drawing.Size = Bitmap1.Size
             Bitmap11 = Nothing
-            Bitmap11 = New System.Drawing.Bitmap(sz.Width, sz.Height, System.Drawing.Imaging.PixelFormat.Format64bppPArgb)
+            Bitmap11 = New System.Drawing.Bitmap(sz.Width, sz.Height, System.Drawing.Imaging.PixelFormat.Format32bppPArgb)
             Dim i As Integer
             Dim j As Integer
             For j = 0 To sz.Height - 1
@@ -388,7 +388,7 @@ Public Class Form2
                 Bitmap17 = New System.Drawing.Bitmap(GlassName2)
             Catch ex As Exception
                 Dim sz As Drawing.Size = Bitmap1.Size
-                Bitmap17 = New System.Drawing.Bitmap(sz.Width, sz.Height, System.Drawing.Imaging.PixelFormat.Format64bppPArgb)
+                Bitmap17 = New System.Drawing.Bitmap(sz.Width, sz.Height, System.Drawing.Imaging.PixelFormat.Format32bppPArgb)
                 Dim i As Integer
                 Dim j As Integer
                 For j = 0 To sz.Height - 1
@@ -400,7 +400,7 @@ Public Class Form2
         Else
             Dim sz As Drawing.Size = Bitmap1.Size
             Bitmap17 = Nothing
-            Bitmap17 = New System.Drawing.Bitmap(sz.Width, sz.Height, System.Drawing.Imaging.PixelFormat.Format64bppPArgb)
+            Bitmap17 = New System.Drawing.Bitmap(sz.Width, sz.Height, System.Drawing.Imaging.PixelFormat.Format32bppPArgb)
             Dim i As Integer
             Dim j As Integer
             For j = 0 To sz.Height - 1
@@ -417,7 +417,7 @@ Public Class Form2
             Try
                 Bitmap6 = New System.Drawing.Bitmap(AlarmBmpName)
             Catch ex As Exception
-                Bitmap6 = New System.Drawing.Bitmap(50, 20, System.Drawing.Imaging.PixelFormat.Format64bppPArgb)
+                Bitmap6 = New System.Drawing.Bitmap(50, 20, System.Drawing.Imaging.PixelFormat.Format32bppPArgb)
                 Dim i As Integer
                 Dim j As Integer
                 For j = 0 To 19

@@ -35,7 +35,7 @@ Public Class Form7
                 ' If the skin cannot be loaded, a plain light blue block the size of Bitmap1 is
                 ' drawn instead, the same as when no skin name is set.
                 newsize = Bitmap1.Size
-                bitmap17 = New Bitmap(newsize.Width, newsize.Height, Imaging.PixelFormat.Format64bppPArgb)
+                bitmap17 = New Bitmap(newsize.Width, newsize.Height, Imaging.PixelFormat.Format32bppPArgb)
                 For iix = 0 To newsize.Width - 1
                     For iiy = 0 To newsize.Height - 1
                         bitmap17.SetPixel(iix, iiy, Color.LightBlue)
@@ -45,7 +45,7 @@ Public Class Form7
             End Try
         Else
             newsize = Bitmap1.Size
-            bitmap17 = New Bitmap(newsize.Width, newsize.Height, Imaging.PixelFormat.Format64bppPArgb)
+            bitmap17 = New Bitmap(newsize.Width, newsize.Height, Imaging.PixelFormat.Format32bppPArgb)
             For iiy = 0 To newsize.Height - 1
                 For iix = 0 To newsize.Width - 1
                     bitmap17.SetPixel(iix, iiy, Color.LightBlue)
