@@ -14,7 +14,6 @@ Public Class Form1
         Dim pos As Point
 
         CurrDir = Application.StartupPath
-        ChDir(CurrDir)
         FirstStart()
         Ini_val0()
         form2b.FormPTransS(Me)
