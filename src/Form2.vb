@@ -7,7 +7,7 @@ Public Class Form2
 
     Private form1b As Form1
 
-    Private Const Str5 As String = "の画像ファイルがありません"
+    Private Const Str5 As String = "画像ファイルがありません"
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim ss As String = ""
@@ -43,7 +43,7 @@ Public Class Form2
                 End If
                 GetFileName = True
             End If
-            CurDir(CurrDir)
+            CurDir()
         End With
     End Function
 
@@ -202,13 +202,13 @@ Public Class Form2
 
     Private Function CheckVal2() As Boolean
         ' Each opacity must lie in 0 to 1 inclusive. Only the first one out of range is reported.
-        If OpacityGlass < 0 OrElse OpacityGlass > 1 Then
+        If xOpacityGlass < 0 OrElse xOpacityGlass > 1 Then
             MsgBox("ガラスの透明度は０．０から１．０までで設定してください")
             CheckVal2 = False
-        ElseIf OpacityGlass2 < 0 OrElse OpacityGlass2 > 1 Then
+        ElseIf xOpacityGlass2 < 0 OrElse xOpacityGlass2 > 1 Then
             MsgBox("ガラスの透明度は０．０から１．０までで設定してください")
             CheckVal2 = False
-        ElseIf OpacityBase < 0 OrElse OpacityBase > 1 Then
+        ElseIf xOpacityBase < 0 OrElse xOpacityBase > 1 Then
             MsgBox("全体の透明度は０．０から１．０までで設定してください")
             CheckVal2 = False
         Else
@@ -285,7 +285,7 @@ Public Class Form2
             If Not File.Exists(BackImageName) Then
                 System.Console.WriteLine("No Exists " & BackImageName)
             End If
-            Bitmap2 = Nothing
+            Bitmap1 = Nothing
             Try
                 Bitmap1 = New System.Drawing.Bitmap(BackImageName)
                 ' The top-left pixel is taken as the background colour, and every pixel of that

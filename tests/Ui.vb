@@ -3,6 +3,9 @@ Imports System.Reflection
 Imports System.Runtime.ExceptionServices
 Imports System.Threading
 
+' All tests share the forms' thread, the program's modules and the registry: one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Test helpers: every form lives on one thread, the registry starts empty, and the dialogs the
 ''' program shows are answered the way a user would.
@@ -123,14 +126,17 @@ Module Ui
 
     ''' <summary>
     ''' Each answer is posted to the form's message loop, so that the watcher ticks again in the
-    ''' dialogs the answer opens.
+    ''' dialogs the answer opens. A form that a plain answer closes is not answered again while it
+    ''' closes; one that a test's handler leaves open gets the plain answer next.
     ''' </summary>
     Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
+        Busy.RemoveWhere(Function(f) f.IsDisposed OrElse Not f.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Busy.Contains(f) OrElse Not f.Visible Then Continue For
             Dim act As Action(Of Form) = Nothing
             Dim name As String = f.GetType().Name
-            If Handlers.ContainsKey(name) AndAlso Handlers(name).Count > 0 Then
+            Dim handled As Boolean = Handlers.ContainsKey(name) AndAlso Handlers(name).Count > 0
+            If handled Then
                 act = Handlers(name).Dequeue()
             ElseIf name = "MessageBoxForm" Then
                 act = AddressOf AnswerMessage
@@ -147,7 +153,7 @@ Module Ui
                 Busy.Add(target)
                 target.BeginInvoke(New MethodInvoker(Sub()
                                                          act(target)
-                                                         Busy.Remove(target)
+                                                         If handled Then Busy.Remove(target)
                                                      End Sub))
             End If
         Next
