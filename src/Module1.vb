@@ -826,7 +826,7 @@ Module Module1
         End Try
 
         Try
-            regi.SetValue("AlarmBmpName", AlarmBmpName)
+            regi.SetValue("AlarmBmpName", xAlarmBmpName)
         Catch askgstr As Exception
         End Try
 

@@ -97,6 +97,7 @@ Public Class SettingsTests
                    Assert.False(dlg.Button12.Enabled)
                    dlg.Button10.PerformClick()
                    Assert.Equal("moon1b.png", dlg.TextBox1.Text)
+                   Assert.Equal("alarm_art.png", dlg.TextBox10.Text)
                    Assert.Equal("1", dlg.TextBox12.Text)
                End Sub)
     End Sub
