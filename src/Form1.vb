@@ -1,7 +1,7 @@
 Public Class Form1
     Inherits Form
 
-    ' The program's one settings dialog; it hides instead of closing, so it keeps its values.
+    ' The settings dialog; 閉じる hides it, so it keeps its values.
     Private form2b As New Form2
     ' The hour and minute at which an alarm last rang, so that it rings once in that minute.
     Private AlarmRang As String = ""
@@ -135,6 +135,11 @@ Public Class Form1
     End Sub
 
     Private Sub ToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
+        ' The title bar's × closes the dialog instead of hiding it, and a closed dialog is disposed.
+        If form2b.IsDisposed Then
+            form2b = New Form2
+            form2b.FormPTransS(Me)
+        End If
         form2b.Show()
     End Sub
 

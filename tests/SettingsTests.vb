@@ -16,6 +16,8 @@ Public Class SettingsTests
         Ui.Run(Sub()
                    Dim clock As Form1 = Ui.StartClock()
                    Dim dlg As Form2 = OpenSettings(clock)
+                   dlg.Close()
+                   dlg = OpenSettings(clock)
                    Assert.Equal("clock_back.png", dlg.TextBox1.Text)
                    Assert.False(dlg.Button6.Enabled)
 
