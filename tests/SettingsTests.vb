@@ -33,8 +33,12 @@ Public Class SettingsTests
                    dlg.Button1.PerformClick()
                    Assert.Equal(Ui.FilePick, dlg.TextBox1.Text)
                    Assert.Equal("moon1_ref.png", dlg.TextBox8.Text)
+                   ' An empty second-hand box keeps the second hand the clock has.
+                   Dim second As Bitmap = Bitmap2
+                   dlg.TextBox2.Text = ""
                    dlg.Button6.PerformClick()
 
+                   Assert.Same(second, Bitmap2)
                    Assert.False(dlg.Visible)
                    Assert.Equal(Ui.FilePick, Ui.Stored(Project, "BackImageName"))
                    Assert.Equal(-5, Ui.Stored(Project, "CenterPos1X"))
