@@ -565,7 +565,7 @@ Module Module1
             reflg = False
         End Try
 
-        If ImageH(2).X = Nothing And ImageH(2).X = Nothing Then
+        If ImageH(2).X = Nothing And ImageH(2).Y = Nothing Then
             reflg = False
         End If
 
