@@ -774,6 +774,7 @@ Module Module1
         regi = Registry.CurrentUser
         Try
             regi = regi.CreateSubKey(ProjectRegStr)
+            regi.Close()
             ' regi goes back to the HKCU root because the next path is a full path, not one
             ' relative to the project key.
             regi = Registry.CurrentUser
@@ -805,6 +806,7 @@ Module Module1
         regi = Registry.CurrentUser
         Try
             regi = regi.CreateSubKey(ProjectRegStr)
+            regi.Close()
             regi = Registry.CurrentUser
             regi = regi.CreateSubKey(FileRegStr & CStr(num))
             regi.SetValue("BackImageName", xBackImageName)
@@ -856,6 +858,7 @@ Module Module1
         regi = Registry.CurrentUser
         Try
             regi = regi.CreateSubKey(ProjectRegStr)
+            regi.Close()
             regi = Registry.CurrentUser
             regi = regi.CreateSubKey(PosRegStr & "0")
 
@@ -890,6 +893,7 @@ Module Module1
         regi = Registry.CurrentUser
         Try
             regi = regi.CreateSubKey(ProjectRegStr)
+            regi.Close()
             regi = Registry.CurrentUser
             regi = regi.CreateSubKey(PosRegStr & CStr(num))
 
