@@ -31,6 +31,7 @@ Public Class Form2
                 GetStr = .FileName
                 Try
                     Dim bm As New System.Drawing.Bitmap(GetStr)
+                    bm.Dispose()
                 Catch ex As Exception
                     MsgBox("ビットマップファイルではありません")
                     .InitialDirectory = ss
