@@ -90,7 +90,7 @@ Module Module1
         regi = Registry.CurrentUser
         Try
             regi = regi.OpenSubKey(ProjectRegStr)
-        Catch askgstr As Exception
+        Catch ex As Exception
             Return False
         End Try
         Try
@@ -111,7 +111,7 @@ Module Module1
             OpacityGlass = CDbl(regi.GetValue("transparencyglass"))
             OpacityBase = CDbl(regi.GetValue("opacitybase"))
             TopMostEn = CBool(regi.GetValue("TopMostEn"))
-        Catch ansgr As Exception
+        Catch ex As Exception
             Return False
         End Try
 
@@ -120,26 +120,26 @@ Module Module1
         ' whole read.
         Try
             GlassName2 = CStr(regi.GetValue("GlassName2"))
-        Catch ansgr As Exception
+        Catch ex As Exception
             GlassName2 = "glass_ref.png"
         End Try
 
         Try
             OpacityGlass2 = CDbl(regi.GetValue("transparencyglass2"))
-        Catch ansgr As Exception
+        Catch ex As Exception
             OpacityGlass2 = 0.5
         End Try
 
         Try
             AlarmBmpName = CStr(regi.GetValue("AlarmBmpName"))
-        Catch ansgr As Exception
+        Catch ex As Exception
         End Try
 
         '-----close -------------------
 
         Try
             regi.Close()
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
@@ -293,13 +293,13 @@ Module Module1
         Try
             str1 = CStr(regi.GetValue("posx"))
             str2 = CStr(regi.GetValue("posy"))
-        Catch askgstr As Exception
+        Catch ex As Exception
         End Try
 
         '-------- close----------
         Try
             regi.Close()
-        Catch askgstr As Exception
+        Catch ex As Exception
         End Try
 
         If str1 <> "" AndAlso str2 <> "" Then
@@ -322,13 +322,13 @@ Module Module1
             regi = regi.CreateSubKey(ProjectRegStr)
             regi.SetValue("posx", CStr(xy.X))
             regi.SetValue("posy", CStr(xy.Y))
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
         Try
             regi.Close()
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
         Return reflg
@@ -347,7 +347,7 @@ Module Module1
 
         Try
             regi = regi.OpenSubKey(AlarmRegStr & CStr(num))
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
@@ -365,7 +365,7 @@ Module Module1
                 xAlarmHour(i) = CInt(regi.GetValue("AlarmHour" & CStr(i)))
                 xAlarmMin(i) = CInt(regi.GetValue("AlarmMin" & CStr(i)))
                 xAlarmEn(i) = CBool(regi.GetValue("AlarmEn" & CStr(i)))
-            Catch askgstr As Exception
+            Catch ex As Exception
                 reflg = False
             End Try
         Next i
@@ -373,13 +373,13 @@ Module Module1
         '-------- close----------
         Try
             xAlarmWavFileName = CStr(regi.GetValue("AlarmWavFileName"))
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
         Try
             regi.Close()
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
@@ -399,7 +399,7 @@ Module Module1
 
         Try
             regi = regi.OpenSubKey(AlarmRegStr & "0")
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
@@ -417,7 +417,7 @@ Module Module1
                 AlarmHour(i) = CInt(regi.GetValue("AlarmHour" & CStr(i)))
                 AlarmMin(i) = CInt(regi.GetValue("AlarmMin" & CStr(i)))
                 AlarmEn(i) = CBool(regi.GetValue("AlarmEn" & CStr(i)))
-            Catch askgstr As Exception
+            Catch ex As Exception
                 reflg = False
             End Try
         Next
@@ -425,13 +425,13 @@ Module Module1
         '-------- close----------
         Try
             AlarmWavFileName = CStr(regi.GetValue("AlarmWavFileName5"))
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
         Try
             regi.Close()
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
@@ -450,7 +450,7 @@ Module Module1
 
         Try
             regi = regi.OpenSubKey(FileRegStr & CStr(num))
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
         reflg = True
@@ -469,32 +469,32 @@ Module Module1
             xOpacityGlass = CDbl(regi.GetValue("transparencyglass"))
             xOpacityBase = CDbl(regi.GetValue("opacitybase"))
             xTopMostEn = CBool(regi.GetValue("TopMostEn"))
-        Catch ansgr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
         Try
             xGlassName2 = CStr(regi.GetValue("GlassName2"))
-        Catch ansgr As Exception
+        Catch ex As Exception
             xGlassName2 = "glass_ref.png"
         End Try
 
         Try
             xOpacityGlass2 = CDbl(regi.GetValue("transparencyglass2"))
-        Catch ansgr As Exception
+        Catch ex As Exception
             xOpacityGlass2 = 0.5
         End Try
 
         Try
             xAlarmBmpName = CStr(regi.GetValue("AlarmBmpName"))
-        Catch ansgr As Exception
+        Catch ex As Exception
         End Try
 
         '-----close -------------------
 
         Try
             regi.Close()
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
@@ -512,7 +512,7 @@ Module Module1
 
         Try
             regi = regi.OpenSubKey(PosRegStr & CStr(num))
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
         reflg = True
@@ -526,13 +526,13 @@ Module Module1
             xImageH(4).Y = CSng(regi.GetValue("ImageH4Y"))
             xImageH(6).X = CSng(regi.GetValue("ImageH6X"))
             xImageH(6).Y = CSng(regi.GetValue("ImageH6Y"))
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
         Try
             regi.Close()
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
@@ -547,7 +547,7 @@ Module Module1
 
         Try
             regi = regi.OpenSubKey(PosRegStr & CStr(num))
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
         reflg = True
@@ -561,7 +561,7 @@ Module Module1
             ImageH(4).Y = CSng(regi.GetValue("ImageH4Y"))
             ImageH(6).X = CSng(regi.GetValue("ImageH6X"))
             ImageH(6).Y = CSng(regi.GetValue("ImageH6Y"))
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
@@ -571,7 +571,7 @@ Module Module1
 
         Try
             regi.Close()
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
@@ -590,21 +590,21 @@ Module Module1
 
         Try
             regi = regi.OpenSubKey(FileRegStr & CStr(num))
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
         Try
             regicheck = CStr(regi.GetValue("BackImageName"))
 
-        Catch ansgr As Exception
+        Catch ex As Exception
             regi = Registry.CurrentUser
             reflg = False
         End Try
 
         Try
             regi.Close()
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
@@ -622,7 +622,7 @@ Module Module1
         regi = Registry.CurrentUser
         Try
             regi = regi.OpenSubKey(AlarmRegStr & CStr(num))
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
@@ -632,14 +632,14 @@ Module Module1
             Else
                 regicheck = CStr(regi.GetValue("AlarmWavFileName"))
             End If
-        Catch ansgr As Exception
+        Catch ex As Exception
             regi = Registry.CurrentUser
             reflg = False
         End Try
 
         Try
             regi.Close()
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
@@ -659,11 +659,11 @@ Module Module1
         Try
             Console.WriteLine(PosRegStr)
             regi = regi.OpenSubKey(PosRegStr & CStr(num), False)
-        Catch askgstr As NullReferenceException
+        Catch ex As NullReferenceException
             regi = Registry.CurrentUser
             reflg = False
             Return False
-        Catch askgstr As Exception
+        Catch ex As Exception
             regi = Registry.CurrentUser
             reflg = False
             Return False
@@ -677,7 +677,7 @@ Module Module1
 
         Try
             regicheck = CSng(regi.GetValue("ImageH2X"))
-        Catch ansgr As Exception
+        Catch ex As Exception
             regi = Registry.CurrentUser
             reflg = False
         End Try
@@ -685,7 +685,7 @@ Module Module1
 
         Try
             regi.Close()
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
@@ -716,7 +716,7 @@ Module Module1
             regi.SetValue("transparencyglass", OpacityGlass)
             regi.SetValue("opacitybase", OpacityBase)
             regi.SetValue("TopMostEn", TopMostEn)
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
@@ -724,17 +724,17 @@ Module Module1
         Try
             regi.SetValue("GlassName2", GlassName2)
             regi.SetValue("transparencyglass2", OpacityGlass2)
-        Catch askgstr As Exception
+        Catch ex As Exception
         End Try
 
         Try
             regi.SetValue("AlarmBmpName", AlarmBmpName)
-        Catch askgstr As Exception
+        Catch ex As Exception
         End Try
 
         Try
             regi.Close()
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
         Return reflg
@@ -754,13 +754,13 @@ Module Module1
                 regi.SetValue("AlarmEn" & CStr(i), AlarmEn(i))
             Next
             regi.SetValue("AlarmWavFileName5", AlarmWavFileName)
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
         Try
             regi.Close()
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
@@ -785,13 +785,13 @@ Module Module1
                 regi.SetValue("AlarmEn" & CStr(i), xAlarmEn(i))
             Next
             regi.SetValue("AlarmWavFileName", xAlarmWavFileName)
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
         Try
             regi.Close()
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
@@ -823,18 +823,18 @@ Module Module1
             regi.SetValue("transparencyglass2", xOpacityGlass2)
             regi.SetValue("opacitybase", xOpacityBase)
             regi.SetValue("TopMostEn", xTopMostEn)
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
         Try
             regi.SetValue("AlarmBmpName", xAlarmBmpName)
-        Catch askgstr As Exception
+        Catch ex As Exception
         End Try
 
         Try
             regi.Close()
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
@@ -872,14 +872,14 @@ Module Module1
             regi.SetValue("ImageH6X", ImageH(6).X)
             regi.SetValue("ImageH6Y", ImageH(6).Y)
 
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
 
         Try
             regi.Close()
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
@@ -905,13 +905,13 @@ Module Module1
             regi.SetValue("ImageH4Y", xImageH(4).Y)
             regi.SetValue("ImageH6X", xImageH(6).X)
             regi.SetValue("ImageH6Y", xImageH(6).Y)
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
         Try
             regi.Close()
-        Catch askgstr As Exception
+        Catch ex As Exception
             reflg = False
         End Try
 
