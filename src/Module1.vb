@@ -63,17 +63,12 @@ Module Module1
         ' then written so the next start finds them.
         If GetRegiFNameX() = False Then
             Call SetRegiFName()
-        Else
-            If BackImageName = "" Then
-            Else
-            End If
         End If
 
         ' Alarms load only when slot 0 exists. Otherwise the alarm arrays keep their
         ' zero-initialised values.
         If CheckRegiFName2Num(0) = True Then
             Call GetRegiFNameAM()
-        Else
         End If
 
 
