@@ -497,7 +497,7 @@ Public Class Form2
     ''' Recall only refills the boxes. The user still has to apply.
     ''' </summary>
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
-        GetRegiFName6Num(1)
+        GetRegiFNameNum(1)
         TextBoxLoad2()
     End Sub
 
@@ -507,7 +507,7 @@ Public Class Form2
     End Sub
 
     Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
-        GetRegiFName6Num(2)
+        GetRegiFNameNum(2)
         TextBoxLoad2()
     End Sub
 
@@ -517,7 +517,7 @@ Public Class Form2
     End Sub
 
     Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
-        GetRegiFName6Num(3)
+        GetRegiFNameNum(3)
         TextBoxLoad2()
     End Sub
 

@@ -437,7 +437,7 @@ Module Module1
     ''' Loads skin preset num into the working copy. It reads the same value names as GetRegiFNameX
     ''' under the SET key plus the slot number.
     ''' </summary>
-    Public Function GetRegiFName6Num(ByVal num As Integer) As Boolean
+    Public Function GetRegiFNameNum(ByVal num As Integer) As Boolean
         Dim regi As RegistryKey
         Dim reflg As Boolean
 
