@@ -7,7 +7,7 @@ Public Class Form2
 
     Private form1b As Form1
 
-    Private Const Str5 As String = "画像ファイルがありません"
+    Private Const NoImageFileStr As String = "画像ファイルがありません"
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim ss As String = ""
@@ -225,49 +225,49 @@ Public Class Form2
     Private Function CheckVal9() As Boolean
         If xBackImageName.Length > 0 Then
             If Not File.Exists(xBackImageName) Then
-                MsgBox("文字盤の" & Str5)
+                MsgBox("文字盤の" & NoImageFileStr)
                 CheckVal9 = False
                 Exit Function
             End If
         End If
         If xHari1Name.Length > 0 Then
             If Not File.Exists(xHari1Name) Then
-                MsgBox("針（秒）の" & Str5)
+                MsgBox("針（秒）の" & NoImageFileStr)
                 CheckVal9 = False
                 Exit Function
             End If
         End If
         If xHari2Name.Length > 0 Then
             If Not File.Exists(xHari2Name) Then
-                MsgBox("針（分）の" & Str5)
+                MsgBox("針（分）の" & NoImageFileStr)
                 CheckVal9 = False
                 Exit Function
             End If
         End If
         If xHari3Name.Length > 0 Then
             If Not File.Exists(xHari3Name) Then
-                MsgBox("針（時）の" & Str5)
+                MsgBox("針（時）の" & NoImageFileStr)
                 CheckVal9 = False
                 Exit Function
             End If
         End If
         If xGlassName.Length > 0 Then
             If Not File.Exists(xGlassName) Then
-                MsgBox("ガラスの透過の" & Str5)
+                MsgBox("ガラスの透過の" & NoImageFileStr)
                 CheckVal9 = False
                 Exit Function
             End If
         End If
         If xGlassName2.Length > 0 Then
             If Not File.Exists(xGlassName2) Then
-                MsgBox("ガラスの反射の" & Str5)
+                MsgBox("ガラスの反射の" & NoImageFileStr)
                 CheckVal9 = False
                 Exit Function
             End If
         End If
         If xAlarmBmpName.Length > 0 Then
             If Not File.Exists(xAlarmBmpName) Then
-                MsgBox("アラーム針の" & Str5)
+                MsgBox("アラーム針の" & NoImageFileStr)
                 CheckVal9 = False
                 Exit Function
             End If
