@@ -23,7 +23,6 @@ Public Class Form2
     ''' Bitmap calls resolve it against the current directory.
     ''' </summary>
     Private Function GetFileName(ByRef GetStr As String) As Boolean
-        Dim ss As String = ""
         With OpenFileDialog1
             GetFileName = False
             .InitialDirectory = CurrDir
@@ -34,7 +33,7 @@ Public Class Form2
                     bm.Dispose()
                 Catch ex As Exception
                     MsgBox("ビットマップファイルではありません")
-                    .InitialDirectory = ss
+                    .InitialDirectory = ""
                     Exit Function
                 End Try
                 ' Only an exact folder match is shortened. A file in a subfolder of the startup
@@ -44,7 +43,6 @@ Public Class Form2
                 End If
                 GetFileName = True
             End If
-            CurDir()
         End With
     End Function
 
