@@ -16,9 +16,9 @@ Public Class Form7
     Public Sub pstart(ByRef xyPoint As Point)
         g = Me.CreateGraphics()
         g.Clear(SystemColors.Control)
-        g.DrawImage(bitmap17, New Point(0, 0))
+        g.DrawImage(Bitmap17, New Point(0, 0))
         Me.DesktopLocation = xyPoint
-        Me.Size = bitmap17.Size
+        Me.Size = Bitmap17.Size
     End Sub
 
     Private Sub Form7_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
@@ -26,35 +26,35 @@ Public Class Form7
         Dim newsize As Size
         If GlassName2.Length > 0 Then
             Try
-                bitmap17 = New Bitmap(GlassName2)
+                Bitmap17 = New Bitmap(GlassName2)
                 ' The top-left pixel is taken as the skin's background and made transparent, so a
                 ' skin must carry that colour in its corner.
-                PBackColor7 = bitmap17.GetPixel(0, 0)
-                bitmap17.MakeTransparent(PBackColor7)
+                PBackColor7 = Bitmap17.GetPixel(0, 0)
+                Bitmap17.MakeTransparent(PBackColor7)
             Catch ex As Exception
                 ' If the skin cannot be loaded, a plain light blue block the size of Bitmap1 is
                 ' drawn instead, the same as when no skin name is set.
                 newsize = Bitmap1.Size
-                bitmap17 = New Bitmap(newsize.Width, newsize.Height, Imaging.PixelFormat.Format32bppPArgb)
+                Bitmap17 = New Bitmap(newsize.Width, newsize.Height, Imaging.PixelFormat.Format32bppPArgb)
                 For iix = 0 To newsize.Width - 1
                     For iiy = 0 To newsize.Height - 1
-                        bitmap17.SetPixel(iix, iiy, Color.LightBlue)
+                        Bitmap17.SetPixel(iix, iiy, Color.LightBlue)
                     Next
                 Next
                 PBackColor = Color.Black
             End Try
         Else
             newsize = Bitmap1.Size
-            bitmap17 = New Bitmap(newsize.Width, newsize.Height, Imaging.PixelFormat.Format32bppPArgb)
+            Bitmap17 = New Bitmap(newsize.Width, newsize.Height, Imaging.PixelFormat.Format32bppPArgb)
             For iiy = 0 To newsize.Height - 1
                 For iix = 0 To newsize.Width - 1
-                    bitmap17.SetPixel(iix, iiy, Color.LightBlue)
+                    Bitmap17.SetPixel(iix, iiy, Color.LightBlue)
                 Next
             Next
             PBackColor = Color.Black
         End If
 
-        Me.Size = bitmap17.Size
+        Me.Size = Bitmap17.Size
         ' pstart clears the form to this same colour before drawing, so whatever the image does
         ' not cover is shown through.
         Me.TransparencyKey = SystemColors.Control
@@ -69,10 +69,9 @@ Public Class Form7
     End Sub
 
     Private Sub Form7_DoubleClick(sender As Object, e As System.EventArgs) Handles Me.DoubleClick
-        Dim PPP As Point
-        PPP = Me.DesktopLocation
-        SetRegiPoint(PPP)
-        Me.DesktopLocation = PPP
+        Dim pos As Point = Me.DesktopLocation
+        SetRegiPoint(pos)
+        Me.DesktopLocation = pos
         form1b.end_job3()
         Application.Exit()
     End Sub
@@ -116,10 +115,8 @@ Public Class Form7
 
     Private Sub Form7_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
         If (e.Button And MouseButtons.Left) = MouseButtons.Left Then
-            Dim iX As New Integer
-            Dim iY As New Integer
-            iX = Me.Left + eMousePoint.X + e.X
-            iY = Me.Top + eMousePoint.Y + e.Y
+            Dim iX As Integer = Me.Left + eMousePoint.X + e.X
+            Dim iY As Integer = Me.Top + eMousePoint.Y + e.Y
             ' All three forms get the same location so their stacked images stay lined up during a
             ' drag.
             form1b.SetDesktopLocation(iX, iY)
